@@ -14,6 +14,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class laundry_uniformissuelist_aspx
         Inherits Global.Laundry_UniformIssueList
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These three fields are shared by every instance of this page type. The first constructor
