@@ -100,8 +100,12 @@ Public Class UniformIssueListPageTests
     <Fact>
     Public Sub SearchWithADateNotInDdMmYyyySaysInvalidTransactionDate()
         Dim browser As Site = Site.SignedIn()
+        Dim errorLog As New IO.FileInfo("../../src/App_Data/ErrorLog.txt")
+        Dim logged As Long = If(errorLog.Exists, errorLog.Length, 0)
         browser.Click("btnSearch", New Dictionary(Of String, String) From {{"hidFrmDate", "2026-12-01"}})
         Assert.Contains("ShowError('Error','Invalid transaction date');", browser.Html)
+        errorLog.Refresh()
+        Assert.Contains("Exception: Invalid transaction date", IO.File.ReadAllText(errorLog.FullName).Substring(CInt(logged)))
     End Sub
 
     <Fact>
@@ -110,5 +114,27 @@ Public Class UniformIssueListPageTests
         browser.Click("btnSearch", New Dictionary(Of String, String) From {{"txtDocNo", "9999"}})
         Assert.Empty(browser.Rows("hidSLno"))
         Assert.Contains("ShowError('Warning','No Data exists');", browser.Html)
+    End Sub
+
+    <Fact>
+    Public Sub TheScriptsTheControlsCallAndTheirFilesAreServed()
+        Dim browser As Site = Site.SignedIn()
+        For Each script As String In {"ShowError(kind, message)", "ShowSuccess()", "ChangeActive()", "NewCal(id, format)", "NumbersOnly(e)",
+                                      "CheckGreater(e)", "tellClickedDivTot()", "PrintInfo(image)", "resizeDiv()", "callSearch()"}
+            Assert.Contains("function " & script & " {", browser.Html)
+        Next
+        Dim page As New Uri(Site.BaseUrl & Site.PagePath)
+        Dim jquery As String = Regex.Match(browser.Html, "<script[^>]* src=""([^""]*/jquery\.min\.js)""").Groups(1).Value
+        Dim image As String = Regex.Match(browser.Html, "type=""image""[^>]* src=""([^""]*)""").Groups(1).Value
+        Assert.Equal(HttpStatusCode.OK, browser.Send(HttpMethod.Get, New Uri(page, image).AbsolutePath).StatusCode)
+        Assert.Equal(HttpStatusCode.OK, browser.Send(HttpMethod.Get, New Uri(page, jquery).AbsolutePath).StatusCode)
+        Assert.Contains("jQuery", browser.Html)
+    End Sub
+
+    <Fact>
+    Public Sub TheHeadClicksTheSearchButtonByItsClientId()
+        Dim browser As Site = Site.SignedIn()
+        Assert.Contains("document.getElementById('ctl00_ContentPlaceHolder1_btnSearch').click();", browser.Html)
+        Assert.Contains("id=""ctl00_ContentPlaceHolder1_btnSearch""", browser.Html)
     End Sub
 End Class
