@@ -20,10 +20,10 @@ Public Class Site
     End Function
 
     ''' <summary>Signs in through the sign-in page and opens the Uniform Issue List.</summary>
-    Public Shared Function SignedIn(Optional ByVal hoCode As String = "HO1") As Site
+    Public Shared Function SignedIn() As Site
         Dim browser As New Site()
         Dim response As HttpResponseMessage = browser.Send(HttpMethod.Post, "/Login.aspx?ReturnUrl=" & Uri.EscapeDataString(PagePath),
-            New Dictionary(Of String, String) From {{"UserCode", "TESTER"}, {"HoCode", hoCode}})
+            New Dictionary(Of String, String) From {{"UserCode", "TESTER"}, {"HoCode", "HO1"}})
         browser.Send(HttpMethod.Get, response.Headers.Location.OriginalString)
         Return browser
     End Function
