@@ -114,7 +114,7 @@ Partial Class Laundry_UniformIssueList
             Dim logFun As GenFunction
             logFun = New GenFunction
             logFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
-
+            Throw
         End Try
     End Sub
 
@@ -160,7 +160,7 @@ Partial Class Laundry_UniformIssueList
                 genFun.RunScript(Me, "ShowError('Warning','No Data exists');", False)
             End If
         Catch ex As Exception
-            genFun.RunScript(Me, "ShowError('Error','" & ex.Message & "');", False)
+            genFun.RunScript(Me, "ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');", False)
             genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -265,7 +265,7 @@ Partial Class Laundry_UniformIssueList
                     genFun.RunScript(Me, "$('#cmdSave').removeAttr('disabled');", False)
                 End If
             Catch ex As Exception
-                genFun.RunScript(Me, "ShowError('Error','" & ex.Message & "');", False)
+                genFun.RunScript(Me, "ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');", False)
                 genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             End Try
         Finally
@@ -289,6 +289,7 @@ Partial Class Laundry_UniformIssueList
             _genfun.ConvertToDate(txtTOdate.Value, ttodate, "dd/MM/yyyy")
             Me.FillRepeater(False, ffrdate, ttodate, "", "", 0)
         Catch ex As Exception
+            _genfun.RunScript(Me, "ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');", False)
             Dim logFun As GenFunction
             logFun = New GenFunction
             logFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
