@@ -24,7 +24,7 @@ Partial Class Laundry_UniformIssueList
 
         If Not IsPostBack Then
             txtTOdate.Value = _genfun.GetDateString(Now.Date, "dd/MM/yyyy")
-            Dim backdays As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(Session("HoCode")).ToString())
+            Dim backdays As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(Session("HoCode")))
             backdays = -1 * backdays
             txtFRMdate.Value = _genfun.GetDateString(Now.Date.AddDays(backdays), "dd/MM/yyyy")
             hidFrmDate.Value = txtFRMdate.Value
@@ -111,9 +111,7 @@ Partial Class Laundry_UniformIssueList
                 infodiv.Visible = True
             End If
         Catch ex As Exception
-            Dim logFun As GenFunction
-            logFun = New GenFunction
-            logFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Throw
         End Try
     End Sub
@@ -124,9 +122,7 @@ Partial Class Laundry_UniformIssueList
     Protected Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         Dim genFun As New GenFunction
         Try
-            Dim bu As New LaundryBLL
-            Dim dt As New DataTable
-            Dim EmpName As String = ""
+            Dim RequestedCode As String = ""
             Dim EmpCode As String = ""
             Dim docNo As Int32 = 0
             Dim fromsdate As Date
@@ -143,7 +139,7 @@ Partial Class Laundry_UniformIssueList
             End If
             '==========================================================
             If Not txtRequestedBy.Value = "" Then
-                EmpName = Me.txtRequestedByHideList.Value
+                RequestedCode = Me.txtRequestedByHideList.Value
             End If
             If Not txtEmployee.Value = "" Then
                 EmpCode = Me.txtEmployeeHideList.Value
@@ -151,7 +147,7 @@ Partial Class Laundry_UniformIssueList
             If Val(txtDocNo.Value) > 0 Then
                 docNo = Val(txtDocNo.Value)
             End If
-            Call FillRepeater(False, fromsdate, toSdate, EmpName, EmpCode, docNo)
+            Call FillRepeater(False, fromsdate, toSdate, RequestedCode, EmpCode, docNo)
 
             If rptItemSelection.Items.Count <= 0 Then
                 rptItemSelection.DataSource = Nothing
@@ -178,7 +174,7 @@ Partial Class Laundry_UniformIssueList
         txtDocNo.Value = ""
         txtRequestedBy.Focus()
 
-        Dim backdays As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(Session("HoCode")).ToString())
+        Dim backdays As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(Session("HoCode")))
         backdays = -1 * backdays
 
         txtTOdate.Value = _genfun.GetDateString(Now.Date, "dd/MM/yyyy")
@@ -198,7 +194,6 @@ Partial Class Laundry_UniformIssueList
             Dim issueDTL As List(Of LLuniformIssueDTL)
             Dim Transactionhistory As List(Of LLuniformIssueHistory)
             Dim bu As LaundryBLL
-            Dim dt As DataTable
             Dim IsSaveSuccess As Boolean
             Dim EnteredCount As Int32
             Try
@@ -206,7 +201,6 @@ Partial Class Laundry_UniformIssueList
                 issueDTL = New List(Of LLuniformIssueDTL)
                 Transactionhistory = New List(Of LLuniformIssueHistory)
                 bu = New LaundryBLL
-                dt = New DataTable
                 IsSaveSuccess = False
 
                 For i As Integer = 0 To rptItemSelection.Items.Count - 1 Step 1
@@ -290,9 +284,7 @@ Partial Class Laundry_UniformIssueList
             Me.FillRepeater(False, ffrdate, ttodate, "", "", 0)
         Catch ex As Exception
             _genfun.RunScript(Me, "ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');", False)
-            Dim logFun As GenFunction
-            logFun = New GenFunction
-            logFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 #End Region
@@ -302,9 +294,7 @@ Partial Class Laundry_UniformIssueList
         Try
             Call clear()
         Catch ex As Exception
-            Dim logFun As GenFunction
-            logFun = New GenFunction
-            logFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 #End Region
