@@ -6,7 +6,7 @@ Imports System.Web.UI.WebControls
 
 Namespace ASP
     ''' <summary>
-    ''' Code-behind page for the uniform issue list. It builds the whole control tree in code and
+    ''' Compiled page class for the uniform issue list. It builds the whole control tree in code and
     ''' inherits page logic from Laundry_UniformIssueList. Static markup is not held as inline
     ''' strings; it is read as byte ranges out of one shared string resource. The ranges below must
     ''' stay contiguous and in order.
@@ -214,7 +214,7 @@ Namespace ASP
             ctrl.Checked = True
             ctrl.Text = "HR"
             ctrl.ID = "RDBHR"
-            ctrl.TabIndex = CShort(-1)
+            ctrl.TabIndex = -1
             Return ctrl
         End Function
 
@@ -228,7 +228,7 @@ Namespace ASP
             ctrl.AutoPostBack = True
             ctrl.Text = "HOD"
             ctrl.ID = "RDBHOD"
-            ctrl.TabIndex = CShort(-1)
+            ctrl.TabIndex = -1
             Return ctrl
         End Function
 
@@ -332,7 +332,7 @@ Namespace ASP
             ctrl.AccessKey = "R"
             ctrl.ID = "btnSearch"
             ctrl.CssClass = "NewButton"
-            ctrl.TabIndex = CShort(6)
+            ctrl.TabIndex = 6
             DirectCast(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
             ctrl.Text = "Search[Alt+R]"
             ctrl.Width = New Unit(90.0R, UnitType.Pixel)
@@ -349,7 +349,7 @@ Namespace ASP
             DirectCast(ctrl, IAttributeAccessor).SetAttribute("Style", "cursor: pointer; margin-left: 1%;")
             ctrl.ID = "btnClear"
             ctrl.CssClass = "NewButton"
-            ctrl.TabIndex = CShort(6)
+            ctrl.TabIndex = 6
             DirectCast(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
             ctrl.AccessKey = "C"
             ctrl.Width = New Unit(90.0R, UnitType.Pixel)
@@ -457,7 +457,7 @@ Namespace ASP
             Dim functions As New Global.GenFunction()
             ' The date column is shown as dd/MM/yyyy. CDate throws on DBNull, so a row with no
             ' URD_REFDATE stops the whole bind, not just this cell.
-            target.SetDataBoundString(0, Convert.ToString(functions.GetDateString(CDate(container.DataItem("URD_REFDATE")), "dd/MM/yyyy"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, functions.GetDateString(CDate(container.DataItem("URD_REFDATE")), "dd/MM/yyyy"))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -785,8 +785,7 @@ Namespace ASP
             ' Balance is Qty minus IssuedQty, worked out late-bound on the raw column values. For
             ' example, Qty 10 and IssuedQty 4 show 6. The result is not clamped, so issued above
             ' requested shows a negative number.
-            Dim qty As Object = container.DataItem("Qty")
-            target.SetDataBoundString(0, Convert.ToString(qty - container.DataItem("IssuedQty"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, Convert.ToString(container.DataItem("Qty") - container.DataItem("IssuedQty"), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -804,8 +803,7 @@ Namespace ASP
             Dim container As RepeaterItem = DirectCast(target.BindingContainer, RepeaterItem)
             ' The same subtraction is repeated for the hidden field, so the posted balance and the
             ' shown balance always come from the same two columns of the same row.
-            Dim qty As Object = container.DataItem("Qty")
-            target.Value = Convert.ToString(qty - container.DataItem("IssuedQty"), CultureInfo.CurrentCulture)
+            target.Value = Convert.ToString(container.DataItem("Qty") - container.DataItem("IssuedQty"), CultureInfo.CurrentCulture)
         End Sub
 
         <DebuggerNonUserCode()>
@@ -836,7 +834,7 @@ Namespace ASP
             ctrl.ID = "imgHistory"
             DirectCast(ctrl, IAttributeAccessor).SetAttribute("Style", "padding: 0px")
             ctrl.CssClass = "NewButton"
-            ctrl.TabIndex = CShort(-1)
+            ctrl.TabIndex = -1
             ctrl.ImageUrl = "../Img/26.png"
             ctrl.ToolTip = "Item Wise History"
             ' The script's result is not returned, so after PrintInfo runs the image click still
@@ -982,7 +980,7 @@ Namespace ASP
             ctrl.ID = "cmdSave"
             DirectCast(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100px;height:30px; cursor: pointer; margin-top:7px;")
             ctrl.Text = "Save[Alt+S]"
-            ctrl.TabIndex = CShort(8)
+            ctrl.TabIndex = 8
             ctrl.CssClass = "NewButton"
             ctrl.AccessKey = "S"
             Return ctrl
@@ -995,7 +993,7 @@ Namespace ASP
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "cmdCancel"
             DirectCast(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100px;height:30px; cursor: pointer;")
-            ctrl.TabIndex = CShort(9)
+            ctrl.TabIndex = 9
             ctrl.Text = "Cancel"
             ctrl.CssClass = "NewButton"
             ' With submit behaviour off, Cancel renders as a plain button that posts back through
